@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 
 Public Class frmBatchBuild
 
@@ -7,8 +7,8 @@ Public Class frmBatchBuild
     End Sub
 
     Public Sub LoadCustomers(ConStr As String)
-        Dim Con As New OleDbConnection
-        Dim Cmd As New OleDbCommand
+        Dim Con As New OdbcConnection
+        Dim Cmd As New OdbcCommand
 
         lvwCustomers.Items.Clear()
 
@@ -19,7 +19,7 @@ Public Class frmBatchBuild
         ' Rows with an empty or NULL install folder or update path are left out.
         Cmd.CommandText = "SELECT * FROM Customers WHERE FTPInstallFolder <> '' AND UpdatePath <> '' ORDER BY CustomerName"
 
-        Dim Rd As OleDbDataReader
+        Dim Rd As OdbcDataReader
         Rd = Cmd.ExecuteReader
         Dim Item As ListViewItem
         While Rd.Read
@@ -56,7 +56,7 @@ Public Class frmBatchBuild
 
     Public Sub DoBuilds()
         Dim BN As String = txtBuildNumber.Text
-        Dim pwd As String = Environment.CurrentDirectory + "\"
+        Dim pwd As String = Environment.CurrentDirectory
 
         For Each Item As ListViewItem In lvwCustomers.CheckedItems
             SetStatus("Building " & Item.Text)

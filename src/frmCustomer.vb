@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Imports DocuPro.Common
 
 Public Class frmCustomer
@@ -57,14 +57,14 @@ Public Class frmCustomer
     Private ReadOnly Property VersionTable() As DataTable
         Get
             If _versionTable Is Nothing Then
-                Dim myConn As New OleDbConnection
-                Dim cmd As New OleDbCommand
+                Dim myConn As New OdbcConnection
+                Dim cmd As New OdbcCommand
 
-                Dim da As OleDbDataAdapter
+                Dim da As OdbcDataAdapter
 
                 Try
                     _versionTable = New DataTable
-                    myConn.ConnectionString = "Provider=SQLOLEDB.1;Integrated Security=SSPI;Initial Catalog=PriteVik;Data Source=sqlserver.example\SQL2008;"
+                    myConn.ConnectionString = ConnectionString
                     myConn.Open()
                     cmd.Connection = myConn
 
@@ -77,7 +77,7 @@ Public Class frmCustomer
                       "AND CustomerProducts.CurrentVersionID = MyTable.ID) " & _
                       "ORDER BY ProductID, VersionNumber DESC"
 
-                    da = New OleDbDataAdapter
+                    da = New OdbcDataAdapter
                     da.SelectCommand = cmd
 
                     da.Fill(_versionTable)
@@ -112,20 +112,20 @@ Public Class frmCustomer
     ''' LoadCustomer, EditSelected and SaveCustomer all rely on these indexes.
     ''' </summary>
     Public Sub LoadModules()
-        Dim myConn As New OleDbConnection
-        Dim cmd As New OleDbCommand
+        Dim myConn As New OdbcConnection
+        Dim cmd As New OdbcCommand
         ' Clear all items in the ListView
         lvwModules.Items.Clear()
 
         ' Define a connection to the database
-        myConn.ConnectionString = "Provider=SQLOLEDB.1;Integrated Security=SSPI;Initial Catalog=PriteVik;Data Source=sqlserver.example\SQL2008;"
+        myConn.ConnectionString = ConnectionString
         myConn.Open()
         cmd.Connection = myConn
 
         ' Get all of the modules (Sort by ModuleName)
         Dim sSQL As String = "SELECT * FROM Modules ORDER BY ModuleName"
         cmd.CommandText = sSQL
-        Dim rs As OleDbDataReader = cmd.ExecuteReader
+        Dim rs As OdbcDataReader = cmd.ExecuteReader
 
         Dim lvi As ListViewItem
 
@@ -158,9 +158,9 @@ Public Class frmCustomer
     ''' here.
     ''' </summary>
     Private Sub LoadPlugins()
-        Dim myConn As New OleDbConnection
+        Dim myConn As New OdbcConnection
         Try
-            Dim cmd As New OleDbCommand
+            Dim cmd As New OdbcCommand
             Try
                 ' Bind the combo column before the grid so each ProductVersionID cell value can be
                 ' found among the ID values. The 0 used below matches the blank row added by the
@@ -171,11 +171,11 @@ Public Class frmCustomer
                 VersionComboBox.DataPropertyName = "ProductVersionID"
 
                 ' Define a connection to the database
-                myConn.ConnectionString = "Provider=SQLOLEDB.1;Integrated Security=SSPI;Initial Catalog=PriteVik;Data Source=sqlserver.example\SQL2008;"
+                myConn.ConnectionString = ConnectionString
                 myConn.Open()
                 cmd.Connection = myConn
                 Dim dt As New DataTable
-                Dim dataAdapter As New OleDbDataAdapter
+                Dim dataAdapter As New OdbcDataAdapter
 
                 'Get a table of all products for this customer.
                 Dim sSQL As String
@@ -212,22 +212,22 @@ Public Class frmCustomer
     ''' mode.
     ''' </summary>
     Public Sub LoadCustomer(ByVal CustomerID As Integer)
-        Dim myConn As New OleDbConnection
-        Dim cmd As New OleDbCommand
+        Dim myConn As New OdbcConnection
+        Dim cmd As New OdbcCommand
         Dim iType As Integer = 0
         Dim sState As String = String.Empty
         ' Must precede the first use of VersionTable, whose query filters on this value.
         _customerId = CustomerID
 
         ' Define a connection to the database
-        myConn.ConnectionString = "Provider=SQLOLEDB.1;Integrated Security=SSPI;Initial Catalog=PriteVik;Data Source=sqlserver.example\SQL2008;"
+        myConn.ConnectionString = ConnectionString
         myConn.Open()
         cmd.Connection = myConn
 
         ' Get the details about this customer
         Dim sSQL As String = "SELECT * FROM Customers WHERE CustomerID = " & CustomerID
         cmd.CommandText = sSQL
-        Dim rs As OleDbDataReader = cmd.ExecuteReader
+        Dim rs As OdbcDataReader = cmd.ExecuteReader
 
         If rs.Read Then
             txtCustomerName.Text = rs.Item("CustomerName") & ""
@@ -295,7 +295,7 @@ Public Class frmCustomer
         VersionComboBox.DataPropertyName = "ProductVersionID"
 
         Dim dt As New DataTable
-        Dim dataAdapter As New OleDbDataAdapter
+        Dim dataAdapter As New OdbcDataAdapter
 
 
         'Get a table of all products for this customer.
@@ -305,7 +305,7 @@ Public Class frmCustomer
                 "CP.ChangeDateTime " & _
         "FROM Products P " & _
         "LEFT OUTER JOIN CustomerProducts CP ON CP.ProductID = P.ProductID AND CP.CustomerID = " & CustomerID & _
-                           "LEFT OUTER JOIN ProductVersions PV ON PV.ID = CP.CurrentVersionID"
+                           " LEFT OUTER JOIN ProductVersions PV ON PV.ID = CP.CurrentVersionID"
         ' CustomerHasProduct is 0 or 1 to match the checkbox column's values. ProductVersionID is
         ' NULL when the customer lacks the product or has no version recorded.
         cmd.CommandText = sSQL
@@ -376,10 +376,10 @@ Public Class frmCustomer
 #Region " Save Customer - Modules "
 
     Public Sub SaveCustomer()
-        Dim myConn As New OleDbConnection
-        Dim cmd As New OleDbCommand
+        Dim myConn As New OdbcConnection
+        Dim cmd As New OdbcCommand
         ' Define a connection to the database
-        myConn.ConnectionString = "Provider=SQLOLEDB.1;Integrated Security=SSPI;Initial Catalog=PriteVik;Data Source=sqlserver.example\SQL2008;"
+        myConn.ConnectionString = ConnectionString
         myConn.Open()
         cmd.Connection = myConn
 
@@ -398,7 +398,7 @@ Public Class frmCustomer
                         "FTPInstallFolder = ?, " & _
                         "UpdatePath = ? " & _
                         "WHERE CustomerID = " & iCustID
-            ' OleDb binds "?" placeholders by position and ignores the parameter names, so these
+            ' Odbc binds "?" placeholders by position and ignores the parameter names, so these
             ' must be added in the same order as the SET list.
             cmd.Parameters.AddWithValue("@CustomerName", Me.txtCustomerName.Text)
             cmd.Parameters.AddWithValue("@CustomerKey", Me.txtCustomerKey.Text)
@@ -742,16 +742,16 @@ Public Class frmCustomer
         comboBox.Items.Clear()
 
         If storage.List.Count <= 0 Then
-            Dim Conn As New OleDbConnection
-            Dim oOleDbCommand As New OleDbCommand
+            Dim Conn As New OdbcConnection
+            Dim oOleDbCommand As New OdbcCommand
             Dim iItems As Integer = 0
 
-            Conn.ConnectionString = "Provider=SQLOLEDB.1;Integrated Security=SSPI;Initial Catalog=PriteVik;Data Source=sqlserver.example\SQL2008;"
+            Conn.ConnectionString = ConnectionString
             Conn.Open()
             oOleDbCommand.Connection = Conn
             Dim sSQL As String = "SELECT * FROM CustomerTypes"
             oOleDbCommand.CommandText = sSQL
-            Dim rs As OleDbDataReader = oOleDbCommand.ExecuteReader
+            Dim rs As OdbcDataReader = oOleDbCommand.ExecuteReader
 
             Dim typeList As New List(Of TypeValidator)
 
