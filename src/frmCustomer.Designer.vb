@@ -353,10 +353,10 @@ Partial Class frmCustomer
         'CustomerPluginSelectedColumn
         '
         Me.CustomerPluginSelectedColumn.DataPropertyName = "CustomerHasProduct"
-        Me.CustomerPluginSelectedColumn.FalseValue = "0"
+        Me.CustomerPluginSelectedColumn.FalseValue = False
         Me.CustomerPluginSelectedColumn.HeaderText = "CustomerPluginSelectedColumn"
         Me.CustomerPluginSelectedColumn.Name = "CustomerPluginSelectedColumn"
-        Me.CustomerPluginSelectedColumn.TrueValue = "1"
+        Me.CustomerPluginSelectedColumn.TrueValue = True
         Me.CustomerPluginSelectedColumn.Width = 20
         '
         'PluginTitleColumn

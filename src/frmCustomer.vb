@@ -175,6 +175,7 @@ Public Class frmCustomer
                 myConn.Open()
                 cmd.Connection = myConn
                 Dim dt As New DataTable
+                dt.Columns.Add("CustomerHasProduct", GetType(Boolean))
                 Dim dataAdapter As New OdbcDataAdapter
 
                 'Get a table of all products for this customer.
@@ -295,6 +296,7 @@ Public Class frmCustomer
         VersionComboBox.DataPropertyName = "ProductVersionID"
 
         Dim dt As New DataTable
+        dt.Columns.Add("CustomerHasProduct", GetType(Boolean))
         Dim dataAdapter As New OdbcDataAdapter
 
 
@@ -306,8 +308,8 @@ Public Class frmCustomer
         "FROM Products P " & _
         "LEFT OUTER JOIN CustomerProducts CP ON CP.ProductID = P.ProductID AND CP.CustomerID = " & CustomerID & _
                            " LEFT OUTER JOIN ProductVersions PV ON PV.ID = CP.CurrentVersionID"
-        ' CustomerHasProduct is 0 or 1 to match the checkbox column's values. ProductVersionID is
-        ' NULL when the customer lacks the product or has no version recorded.
+        ' CustomerHasProduct is 0 or 1, stored in dt as a Boolean, which Mono's check box cell needs.
+        ' ProductVersionID is NULL when the customer lacks the product or has no version recorded.
         cmd.CommandText = sSQL
 
 
@@ -466,9 +468,8 @@ Public Class frmCustomer
         For Each row In PluginsDataGridView.Rows
             Dim productId As Integer = CInt(row.Cells("ProductIdColumn").Value)
 
-            ' The cell may hold the bound 0/1 or the column's TrueValue "1" after a click;
-            ' late-bound comparison with 1 treats both alike.
-            If (row.Cells("CustomerPluginSelectedColumn").Value = 1) Then
+            ' The cell holds the bound Boolean, before and after a click.
+            If (row.Cells("CustomerPluginSelectedColumn").Value = True) Then
                 'If the customer has the product, then update or create the version.
                 Dim version As String = row.Cells("VersionComboBox").FormattedValue
 
@@ -688,7 +689,7 @@ Public Class frmCustomer
 
         Dim row As DataGridViewRow
         For Each row In PluginsDataGridView.Rows
-            If (row.Cells("CustomerPluginSelectedColumn").Value = 1) Then
+            If (row.Cells("CustomerPluginSelectedColumn").Value = True) Then
                 'If the customer has the product, then a version must be chosen.
                 Dim productVersionId As String = If(IsDBNull(row.Cells("VersionComboBox").Value), "NULL", row.Cells("VersionComboBox").Value)
                 Dim productId As Integer = row.Cells("ProductIdColumn").Value
@@ -796,6 +797,29 @@ Public Class frmCustomer
     End Sub
 
     ''' <summary>
+    ''' The Version cell shows the name of the version whose ID it holds, which Mono's combo box cell
+    ''' does not look up itself.
+    ''' </summary>
+    Private Sub PluginsDataGridView_CellFormatting(sender As Object, e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles PluginsDataGridView.CellFormatting
+        If e.ColumnIndex = VersionComboBox.Index AndAlso Not IsDBNull(e.Value) Then
+            e.Value = Versions.Find(Function(x) x.ProductVersionId = e.Value).Version
+            e.FormattingApplied = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo box cell commits the picked version's name, which is no ID: store the picked
+    ''' version's ID instead and close the editor.
+    ''' </summary>
+    Private Sub PluginsDataGridView_DataError(sender As Object, e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles PluginsDataGridView.DataError
+        If e.ColumnIndex = VersionComboBox.Index AndAlso _currentCombo IsNot Nothing Then
+            Dim versionId = _currentCombo.SelectedValue
+            PluginsDataGridView.CancelEdit()
+            PluginsDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = versionId
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Column 3 is VersionComboBox. The editing combo is shared between cells, so on every show its
     ''' list is cut down to the current product's versions. This prevents picking another product's
     ''' version.
@@ -814,9 +838,9 @@ Public Class frmCustomer
             Dim rowIndex As Integer = Me.PluginsDataGridView.CurrentCell.RowIndex
 
             Dim productId As Integer = PluginsDataGridView.Rows.Item(rowIndex).Cells("ProductIdColumn").Value
-            ' Read the current version before DataSource is replaced, then restore it through Text
-            ' below.
-            Dim version As String = CType(combo.SelectedItem, DataRowView).Row("Version")
+            ' Read the current version's name from the cell, then restore it through Text below once
+            ' DataSource is replaced.
+            Dim version As String = PluginsDataGridView.CurrentCell.FormattedValue
 
             Dim rows = VersionTable.Select("ProductID = " & productId)
             ' Copy keeps the schema; Clear empties it so only this product's rows are imported.
