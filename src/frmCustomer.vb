@@ -688,7 +688,9 @@ Public Class frmCustomer
         End If
 
         Dim row As DataGridViewRow
-        For Each row In PluginsDataGridView.Rows
+        ' By index: Mono builds the rows anew when SelectTab first shows the grid.
+        For i = 0 To PluginsDataGridView.Rows.Count - 1
+            row = PluginsDataGridView.Rows(i)
             If (row.Cells("CustomerPluginSelectedColumn").Value = True) Then
                 'If the customer has the product, then a version must be chosen.
                 Dim productVersionId As String = If(IsDBNull(row.Cells("VersionComboBox").Value), "NULL", row.Cells("VersionComboBox").Value)
