@@ -150,6 +150,13 @@ Namespace DevExpress.XtraGrid
         Public Property MainView As DevExpress.XtraGrid.Views.Base.BaseView
         Public ReadOnly Property ViewCollection As New List(Of DevExpress.XtraGrid.Views.Base.BaseView)
 
+        ''' <summary>
+        ''' The columns share the grid's width, as the suite's grid does by default.
+        ''' </summary>
+        Public Sub New()
+            AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        End Sub
+
         Public Shadows Property DataSource As Object
             Get
                 Return MyBase.DataSource
