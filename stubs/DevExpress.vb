@@ -14,9 +14,7 @@ Namespace DevExpress.Utils
 
     Public Enum FormatType
         None
-        Numeric
         DateTime
-        Custom
     End Enum
 
     Public Class FormatInfo
@@ -38,14 +36,8 @@ End Namespace
 Namespace DevExpress.XtraEditors.Controls
 
     Public Enum BorderStyles
-        NoBorder
-        Simple
-        Flat
-        HotFlat
-        UltraFlat
-        Style3D
-        Office2003
         [Default]
+        HotFlat
     End Enum
 
 End Namespace
@@ -54,8 +46,6 @@ Namespace DevExpress.XtraEditors
 
     Public Enum SplitFixedPanel
         None
-        Panel1
-        Panel2
     End Enum
 
     Public Class SplitGroupPanel
@@ -141,7 +131,7 @@ End Namespace
 Namespace DevExpress.XtraGrid
 
     ''' <summary>
-    ''' A read-only grid bound to a list: setting DataSource makes a GridColumn per property of the
+    ''' A grid bound to a list: setting DataSource makes a GridColumn per property of the
     ''' list's items, named after it.
     ''' </summary>
     Public Class GridControl
