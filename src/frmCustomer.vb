@@ -120,6 +120,7 @@ Public Class frmCustomer
         ' Define a connection to the database
         myConn.ConnectionString = ConnectionString
         myConn.Open()
+        Try
         cmd.Connection = myConn
 
         ' Get all of the modules (Sort by ModuleName)
@@ -144,9 +145,11 @@ Public Class frmCustomer
         End While
         rs.Close()
 
+        Finally
         cmd.Dispose()
         myConn.Close()
         myConn.Dispose()
+        End Try
     End Sub
 
 #End Region
@@ -223,6 +226,7 @@ Public Class frmCustomer
         ' Define a connection to the database
         myConn.ConnectionString = ConnectionString
         myConn.Open()
+        Try
         cmd.Connection = myConn
 
         ' Get the details about this customer
@@ -321,9 +325,11 @@ Public Class frmCustomer
 
 
         rs.Close()
+        Finally
         cmd.Dispose()
         myConn.Close()
         myConn.Dispose()
+        End Try
 
         ' Set last. SaveCustomer reads these to choose UPDATE over INSERT and to target the row.
         bEditMode = True
@@ -383,6 +389,7 @@ Public Class frmCustomer
         ' Define a connection to the database
         myConn.ConnectionString = ConnectionString
         myConn.Open()
+        Try
         cmd.Connection = myConn
 
         Dim iType As Integer = getSelectedType()
@@ -565,9 +572,11 @@ Public Class frmCustomer
             cmd.ExecuteNonQuery()
         End If
 
+        Finally
         cmd.Dispose()
         myConn.Close()
         myConn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -751,6 +760,7 @@ Public Class frmCustomer
 
             Conn.ConnectionString = ConnectionString
             Conn.Open()
+            Try
             oOleDbCommand.Connection = Conn
             Dim sSQL As String = "SELECT * FROM CustomerTypes"
             oOleDbCommand.CommandText = sSQL
@@ -767,6 +777,11 @@ Public Class frmCustomer
             rs.Close()
 
             storage.DataSource = typeList
+            Finally
+            oOleDbCommand.Dispose()
+            Conn.Close()
+            Conn.Dispose()
+            End Try
         End If
         For Each o As TypeValidator In storage.List
             comboBox.Items.Add(o)

@@ -52,8 +52,12 @@ Public Class CustomerTests
                          Item(form, "Imaging").Checked = True
                          form.btnOK.PerformClick()
                      End Sub)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Dim connections = Db.Rows("SHOW STATUS LIKE 'Threads_connected'")
         main.btnAdd.PerformClick()
 
+        Assert.Equal(connections, Db.Rows("SHOW STATUS LIKE 'Threads_connected'"))
         Dim today = Date.Today.ToShortDateString()
         Assert.Equal({"County,City,Reseller", "Cashiering|False||,Imaging|False||,Indexing|False||,Recording|False||", today & "|0", today & "|0"}, shown)
         Assert.Equal({"4|Dale County|DALE||KS|2|dale|/srv/dale"}, Db.Rows("SELECT * FROM Customers WHERE CustomerID = 4"))
