@@ -15,27 +15,30 @@ Public Class frmBatchBuild
         Con.ConnectionString = ConStr
         Con.Open()
 
-        Cmd.Connection = Con
-        ' Rows with an empty or NULL install folder or update path are left out.
-        Cmd.CommandText = "SELECT * FROM Customers WHERE FTPInstallFolder <> '' AND UpdatePath <> '' ORDER BY CustomerName"
+        Try
+            Cmd.Connection = Con
+            ' Rows with an empty or NULL install folder or update path are left out.
+            Cmd.CommandText = "SELECT * FROM Customers WHERE FTPInstallFolder <> '' AND UpdatePath <> '' ORDER BY CustomerName"
 
-        Dim Rd As OdbcDataReader
-        Rd = Cmd.ExecuteReader
-        Dim Item As ListViewItem
-        While Rd.Read
-            Item = New ListViewItem
-            ' Appending "" turns a DBNull column into an empty string.
-            Item.Text = Rd.Item("CustomerName") & ""
-            Item.SubItems.Add(Rd.Item("FTPInstallFolder") & "")
-            Item.SubItems.Add(Rd.Item("UpdatePath") & "")
-            Item.Tag = Rd.Item("CustomerID")
-            lvwCustomers.Items.Add(Item)
-        End While
+            Dim Rd As OdbcDataReader
+            Rd = Cmd.ExecuteReader
+            Dim Item As ListViewItem
+            While Rd.Read
+                Item = New ListViewItem
+                ' Appending "" turns a DBNull column into an empty string.
+                Item.Text = Rd.Item("CustomerName") & ""
+                Item.SubItems.Add(Rd.Item("FTPInstallFolder") & "")
+                Item.SubItems.Add(Rd.Item("UpdatePath") & "")
+                Item.Tag = Rd.Item("CustomerID")
+                lvwCustomers.Items.Add(Item)
+            End While
 
-        Rd.Close()
-        Cmd.Dispose()
-        Con.Close()
-        Con.Dispose()
+            Rd.Close()
+        Finally
+            Cmd.Dispose()
+            Con.Close()
+            Con.Dispose()
+        End Try
     End Sub
 
     Private Sub btnBuild_Click(sender As System.Object, e As System.EventArgs) Handles btnBuild.Click
@@ -46,12 +49,14 @@ Public Class frmBatchBuild
         lvwCustomers.Enabled = False
         txtBuildNumber.Enabled = False
 
-        DoBuilds()
-
-        Cursor = Cursors.Default
-        btnBuild.Enabled = True
-        lvwCustomers.Enabled = True
-        txtBuildNumber.Enabled = True
+        Try
+            DoBuilds()
+        Finally
+            Cursor = Cursors.Default
+            btnBuild.Enabled = True
+            lvwCustomers.Enabled = True
+            txtBuildNumber.Enabled = True
+        End Try
     End Sub
 
     Public Sub DoBuilds()
@@ -70,16 +75,18 @@ Public Class frmBatchBuild
             Dim procInfo As New ProcessStartInfo
             procInfo.FileName = "build.bat"
             procInfo.WorkingDirectory = pwd
-            procInfo.Arguments = CustID & " " & BN & " " & Path
+            procInfo.Arguments = """" & CustID & """ """ & BN & """ """ & Path & """"
             procInfo.WindowStyle = ProcessWindowStyle.Minimized
             proc = System.Diagnostics.Process.Start(procInfo)
-            proc.WaitForExit()
+            Using proc
+                proc.WaitForExit()
 
-            ' Any nonzero exit stops the batch, so the remaining checked customers are not built.
-            If proc.ExitCode <> 0 Then
-                SetStatus("Error occured building " & Item.Text & ".", True)
-                Exit Sub
-            End If
+                ' Any nonzero exit stops the batch, so the remaining checked customers are not built.
+                If proc.ExitCode <> 0 Then
+                    SetStatus("Error occured building " & Item.Text & ".", True)
+                    Exit Sub
+                End If
+            End Using
         Next
 
         SetStatus("Builds Complete.")
