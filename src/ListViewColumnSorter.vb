@@ -82,8 +82,8 @@ Public Class ListViewColumnSorter
 End Class
 
 ''' <summary>
-''' Val turns non-numeric text into 0, and the Double difference is rounded to Integer, so "1.2" and
-''' "1.5" (difference -0.3) compare equal.
+''' Val turns non-numeric text into 0, and the two Double values are compared, so "1.2" sorts before
+''' "1.5".
 ''' </summary>
 Public Class ListViewItemComparerInt
     Implements IComparer
@@ -97,8 +97,7 @@ Public Class ListViewItemComparerInt
         col = column
     End Sub
     Public Function Compare(x As Object, y As Object) As Integer Implements System.Collections.IComparer.Compare
-        ' Differences outside the Integer range raise an OverflowException.
-        Return Val(DirectCast(x, ListViewItem).SubItems(col).Text) - Val(DirectCast(y, ListViewItem).SubItems(col).Text)
+        Return Val(DirectCast(x, ListViewItem).SubItems(col).Text).CompareTo(Val(DirectCast(y, ListViewItem).SubItems(col).Text))
 
     End Function
     Private col As Integer
@@ -115,7 +114,7 @@ Public Class ListViewItemComparerIntDesc
         col = column
     End Sub
     Public Function Compare(x As Object, y As Object) As Integer Implements System.Collections.IComparer.Compare
-        Return Val(DirectCast(y, ListViewItem).SubItems(col).Text) - Val(DirectCast(x, ListViewItem).SubItems(col).Text)
+        Return Val(DirectCast(y, ListViewItem).SubItems(col).Text).CompareTo(Val(DirectCast(x, ListViewItem).SubItems(col).Text))
 
     End Function
     Private col As Integer
