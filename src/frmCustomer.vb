@@ -591,8 +591,7 @@ Public Class frmCustomer
     ''' Valid requires non-empty text. With DropDownList, that implies an item is selected.
     ''' </summary>
     Private Function getSelectedState() As String
-        Dim sState As String = cmbState.Items.Item(Me.cmbState.SelectedIndex).ToString
-        Return sState
+        Return cmbState.Items.Item(Me.cmbState.SelectedIndex).ToString
     End Function
 
 #End Region
@@ -755,16 +754,15 @@ Public Class frmCustomer
 
         If storage.List.Count <= 0 Then
             Dim Conn As New OdbcConnection
-            Dim oOleDbCommand As New OdbcCommand
-            Dim iItems As Integer = 0
+            Dim oOdbcCommand As New OdbcCommand
 
             Conn.ConnectionString = ConnectionString
             Conn.Open()
             Try
-            oOleDbCommand.Connection = Conn
+            oOdbcCommand.Connection = Conn
             Dim sSQL As String = "SELECT * FROM CustomerTypes"
-            oOleDbCommand.CommandText = sSQL
-            Dim rs As OdbcDataReader = oOleDbCommand.ExecuteReader
+            oOdbcCommand.CommandText = sSQL
+            Dim rs As OdbcDataReader = oOdbcCommand.ExecuteReader
 
             Dim typeList As New List(Of TypeValidator)
 
@@ -778,7 +776,7 @@ Public Class frmCustomer
 
             storage.DataSource = typeList
             Finally
-            oOleDbCommand.Dispose()
+            oOdbcCommand.Dispose()
             Conn.Close()
             Conn.Dispose()
             End Try
@@ -791,7 +789,7 @@ Public Class frmCustomer
 #End Region
 
     ''' <summary>
-    ''' Picking a non-zero version ticks the row automatically. Cells(0) is ProductIdColumn.
+    ''' Picking a non-zero version ticks the row automatically.
     ''' </summary>
     Private Sub PluginsDataGridView_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles PluginsDataGridView.CellValueChanged
         If e.RowIndex >= 0 AndAlso e.ColumnIndex = VersionComboBox.Index AndAlso
@@ -803,7 +801,7 @@ Public Class frmCustomer
             Dim versionId As Integer = CInt(PluginsDataGridView.Rows.Item(e.RowIndex).Cells(e.ColumnIndex).Value)
 
             'Get version.
-            Dim pvt = Versions.Find(Function(x) x.ProductVersionId = versionId And x.ProductId = PluginsDataGridView.Rows.Item(e.RowIndex).Cells(0).Value)
+            Dim pvt = Versions.Find(Function(x) x.ProductVersionId = versionId And x.ProductId = PluginsDataGridView.Rows.Item(e.RowIndex).Cells("ProductIdColumn").Value)
 
             If pvt IsNot Nothing Then
                 If pvt.Testing Then
@@ -837,12 +835,12 @@ Public Class frmCustomer
     End Sub
 
     ''' <summary>
-    ''' Column 3 is VersionComboBox. The editing combo is shared between cells, so on every show its
+    ''' The editing combo is shared between cells, so on every show its
     ''' list is cut down to the current product's versions. This prevents picking another product's
     ''' version.
     ''' </summary>
     Private Sub PluginsDataGridView_EditingControlShowing(sender As Object, e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles PluginsDataGridView.EditingControlShowing
-        If PluginsDataGridView.CurrentCell.ColumnIndex = 3 Then
+        If PluginsDataGridView.CurrentCell.ColumnIndex = VersionComboBox.Index Then
 
             Dim combo = TryCast(e.Control, ComboBox)
 
@@ -887,7 +885,7 @@ Public Class frmCustomer
         End If
 
         'Gets ProductVersionId.
-        Dim combo As ComboBox = CType(_currentCombo, ComboBox)
+        Dim combo As ComboBox = _currentCombo
         Dim id As Integer
 
         If TypeOf combo.SelectedValue Is DataRowView Then
