@@ -60,7 +60,7 @@ Public Class frmBatchBuild
     End Sub
 
     Public Sub DoBuilds()
-        Dim BN As String = txtBuildNumber.Text
+        Dim BuildNumber As String = txtBuildNumber.Text
         Dim pwd As String = Environment.CurrentDirectory
 
         For Each Item As ListViewItem In lvwCustomers.CheckedItems
@@ -68,14 +68,14 @@ Public Class frmBatchBuild
 
             ' SubItems(1) is FTPInstallFolder and SubItems(2) is UpdatePath, in the order
             ' LoadCustomers adds them.
-            Dim CustID As String = Item.SubItems(1).Text
+            Dim FTPFolder As String = Item.SubItems(1).Text
             Dim Path As String = Item.SubItems(2).Text
 
             Dim proc As Process
             Dim procInfo As New ProcessStartInfo
             procInfo.FileName = "build.bat"
             procInfo.WorkingDirectory = pwd
-            procInfo.Arguments = """" & CustID & """ """ & BN & """ """ & Path & """"
+            procInfo.Arguments = """" & FTPFolder & """ """ & BuildNumber & """ """ & Path & """"
             procInfo.WindowStyle = ProcessWindowStyle.Minimized
             proc = System.Diagnostics.Process.Start(procInfo)
             Using proc
